@@ -7,6 +7,8 @@ Partial Public Class BaloonToolTip
     Public Sub New()
         MyBase.New()
         InitializeComponent()
+        c_MeHeight = Me.Height
+        c_MeWidth = Me.Width
     End Sub
 
 #Region "Private and Public Variables and Constants"
