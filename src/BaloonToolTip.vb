@@ -38,18 +38,19 @@ Partial Public Class BaloonToolTip
             gpth.AddPolygon(pnts)
         Else
             Dim pnts() As Point = _
-            {New Point(170, 0), _
-            New Point(70, 0), _
-            New Point(70, c_lblHeight), _
-            New Point(0, 120), _
-            New Point(c_lblWidth, c_lblHeight), _
-            New Point(170, c_lblHeight)}
+            {New Point(lblBaloonTip.Left + c_lblWidth, 0), _
+            New Point(lblBaloonTip.Left, 0), _
+            New Point(lblBaloonTip.Left, c_lblHeight), _
+            New Point(lblBaloonTip.Left + 30, 120), _
+            New Point(lblBaloonTip.Left + 130, c_lblHeight), _
+            New Point(lblBaloonTip.Left + c_lblWidth, c_lblHeight)}
 
             gpth.AddPolygon(pnts)
         End If
         ' The region clips the control to the polygon, so anything drawn outside it is hidden. It
         ' is rebuilt on every repaint.
         Me.Region = New Region(gpth)
+        gpth.Dispose()
         lblBaloonTip.Height = c_lblHeight
         lblBaloonTip.Width = c_lblWidth
         lblBaloonTip.Text = mText

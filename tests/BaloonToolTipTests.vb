@@ -49,9 +49,9 @@ Public Class BaloonToolTipTests
 
         tip.ShowBaloonToolTip("Left", 100, 300, False)
         tip.Refresh()
-        Assert.True(tip.Region.IsVisible(100, 60))
-        Assert.False(tip.Region.IsVisible(20, 60))
-        Assert.False(tip.Region.IsVisible(190, 60))
+        Assert.True(tip.Region.IsVisible(170, 60))
+        Assert.True(tip.Region.IsVisible(350, 60))
+        Assert.False(tip.Region.IsVisible(100, 60))
         Assert.Equal("Left", tip.BaloonText)
         tip.FindForm().Close()
     End Sub
