@@ -32,7 +32,7 @@ Partial Public Class BaloonToolTip
             {New Point(0, 0), _
             New Point(c_lblWidth, 0), _
             New Point(c_lblWidth, c_lblHeight), _
-            New Point(170, 120), _
+            New Point(170, c_lblHeight), _
             New Point(70, c_lblHeight), _
             New Point(0, c_lblHeight)}
             gpth.AddPolygon(pnts)
@@ -41,7 +41,7 @@ Partial Public Class BaloonToolTip
             {New Point(lblBaloonTip.Left + c_lblWidth, 0), _
             New Point(lblBaloonTip.Left, 0), _
             New Point(lblBaloonTip.Left, c_lblHeight), _
-            New Point(lblBaloonTip.Left + 30, 120), _
+            New Point(lblBaloonTip.Left + 30, c_lblHeight), _
             New Point(lblBaloonTip.Left + 130, c_lblHeight), _
             New Point(lblBaloonTip.Left + c_lblWidth, c_lblHeight)}
 
